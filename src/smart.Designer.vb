@@ -1,0 +1,43 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class smart
+   Inherits System.Windows.Forms.Form
+
+   'Form overrides dispose to clean up the component list.
+   <System.Diagnostics.DebuggerNonUserCode()> _
+   Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+      Try
+         If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+         End If
+      Finally
+         MyBase.Dispose(disposing)
+      End Try
+   End Sub
+   Private components As System.ComponentModel.IContainer
+
+   'NOTE: The following procedure is required by the Windows Form Designer
+   'It can be modified using the Windows Form Designer.  
+   'Do not modify it using the code editor.
+   <System.Diagnostics.DebuggerStepThrough()> _
+   Private Sub InitializeComponent()
+      Me.SuspendLayout()
+      '
+      'smart
+      '
+      Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+      Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+      Me.BackColor = System.Drawing.Color.White
+      Me.BackgroundImage = Global.cylevia.My.Resources.Resources.software_welcome
+      Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+      Me.ClientSize = New System.Drawing.Size(318, 198)
+      Me.ControlBox = False
+      Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+      Me.MaximizeBox = False
+      Me.MinimizeBox = False
+      Me.Name = "smart"
+      Me.ShowInTaskbar = False
+      Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+      Me.ResumeLayout(False)
+
+   End Sub
+End Class
