@@ -60,6 +60,10 @@ Partial Public Class Form1
 
     End Function
 
+    Private Function Reverse(ByVal text As String) As String
+        Return StrReverse(text)
+    End Function
+
     Private Sub login_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles login.Click
 
         If Not check_status() Then
