@@ -501,7 +501,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub NorbetorLnk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NorbetorLnk.Click
+    Private Sub NorbetorLnk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NorbetorLnk.Click, ActivateNow.Click
         Try
             System.Diagnostics.Process.Start("http://www.vendor.example")
         Catch ex As Exception
@@ -515,5 +515,97 @@ Partial Public Class Form1
             Exit Sub
         End If
         set_values()
+    End Sub
+
+    Private Sub set_values()
+        setconfig.UpdateAppSettings("MIN", minimum.Text)
+        setconfig.UpdateAppSettings("MAX", maximum.Text)
+        setconfig.UpdateAppSettings("EXCHANGE", rewardex.Text)
+        System.Configuration.ConfigurationManager.RefreshSection("appSettings")
+        MIN = minimum.Text
+        MAX = maximum.Text
+        EXCHANGE = rewardex.Text
+        MessageBox.Show("Gift and reward parameters were saved successfully.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub list_users(ByVal lb As ListBox)
+        Dim users As DataTable = processor.get_all_users
+        Dim lin As DataRow
+
+        lb.Items.Clear()
+        If Not users Is Nothing Then
+            For Each lin In users.Rows
+                lb.Items.Add(lin(0))
+            Next
+        End If
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        If ListBox6.SelectedIndex < 0 Then
+            MessageBox.Show("Please select a user to delete.", "No User", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+
+        If MessageBox.Show("Are you sure you want to delete this user?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
+            If processor.delete_user(ListBox6.SelectedItem) > 0 Then
+                MessageBox.Show("User " & ListBox6.SelectedItem & " was deleted from Database.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Else
+                MessageBox.Show("An error occured while user " & ListBox6.SelectedItem & " was being deleted from Database.", "Failed", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End If
+            list_users(ListBox6)
+        End If
+    End Sub
+
+    Private Sub ListBox5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox5.SelectedIndexChanged
+        If ListBox5.SelectedIndex >= 0 Then
+            Dim gc_record As DataTable = processor.gift_card_exist(ListBox5.SelectedItem)
+            If Not gc_record Is Nothing Then
+                ListBox4.SelectedItem = gc_record.Rows(0)(1).ToString
+            End If
+        End If
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        If ListBox5.SelectedIndex < 0 Or ListBox4.SelectedIndex < 0 Then
+            MessageBox.Show("Please select a card and its status.", "No Selection", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+
+        If processor.set_card_status(ListBox5.SelectedItem, ListBox4.SelectedItem) > 0 Then
+            MessageBox.Show("Gift Card Number " & ListBox5.SelectedItem & " is now " & ListBox4.SelectedItem & ".", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Else
+            MessageBox.Show("An error occured while Gift Card Number " & ListBox5.SelectedItem & " was being updated.", "Failed", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
+        TabControl1_SelectedIndexChanged(sender, e)
+    End Sub
+
+    Private Sub PrintViewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintViewToolStripMenuItem.Click
+        If ListBox1.SelectedIndex < 0 Then
+            MessageBox.Show("Please select a card to print.", "No Card", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+
+        Dim report As New System.Drawing.Printing.PrintDocument
+        Dim preview As New PrintPreviewDialog
+        report.DocumentName = "Gift Card " & ListBox1.SelectedItem
+        AddHandler report.PrintPage, AddressOf print_card_report
+        preview.Document = report
+        preview.ShowDialog(Me)
+    End Sub
+
+    ' The report of the card selected in ListBox1, as the Report tab shows it.
+    Private Sub print_card_report(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        Dim text As String = "Gift Card Number: " & ListBox1.SelectedItem & vbCrLf & Label22.Text & vbCrLf & Label23.Text & vbCrLf & vbCrLf & Label17.Text & vbCrLf
+        Dim item As Object
+
+        For Each item In ListBox2.Items
+            text &= item & vbCrLf
+        Next
+        text &= vbCrLf & Label18.Text & vbCrLf
+        For Each item In ListBox3.Items
+            text &= item & vbCrLf
+        Next
+        text &= vbCrLf & Label37.Text & vbCrLf & TextBox4.Text
+        e.Graphics.DrawString(text, Me.Font, Brushes.Black, e.MarginBounds)
     End Sub
 End Class

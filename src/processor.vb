@@ -504,4 +504,64 @@ Public Class processor
 
 #End Region
 
+#Region "sets the status of a card"
+
+   Public Shared Function set_card_status(ByVal c As String, ByVal st As String) As Integer
+      Dim dbcon As New OleDbConnection
+      Dim dbcommand As New OleDbCommand
+      Dim flg As Integer
+
+      dbcon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=cards.mdb;Persist Security Info=True"
+      dbcommand.Connection = dbcon
+
+      dbcommand.CommandText = "update card set card_status=?, card_upadte=? where card_no=?"
+      dbcommand.Parameters.AddWithValue("?", If(st, ""))
+      dbcommand.Parameters.AddWithValue("?", DateTime.Now.ToString)
+      dbcommand.Parameters.AddWithValue("?", If(c, ""))
+
+      If dbcon.State = ConnectionState.Closed Then
+         dbcon.Open()
+      End If
+      Try
+         flg = dbcommand.ExecuteNonQuery()
+      Catch dba_ex As Exception
+         flg = 0
+      End Try
+      If dbcon.State = ConnectionState.Open Then
+         dbcon.Close()
+      End If
+      Return flg
+   End Function
+
+#End Region
+
+#Region "deletes a user"
+
+   Public Shared Function delete_user(ByVal u As String) As Integer
+      Dim dbcon As New OleDbConnection
+      Dim dbcommand As New OleDbCommand
+      Dim flg As Integer
+
+      dbcon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=cards.mdb;Persist Security Info=True"
+      dbcommand.Connection = dbcon
+
+      dbcommand.CommandText = "delete from client where userid=?"
+      dbcommand.Parameters.AddWithValue("?", If(u, ""))
+
+      If dbcon.State = ConnectionState.Closed Then
+         dbcon.Open()
+      End If
+      Try
+         flg = dbcommand.ExecuteNonQuery()
+      Catch dba_ex As Exception
+         flg = 0
+      End Try
+      If dbcon.State = ConnectionState.Open Then
+         dbcon.Close()
+      End If
+      Return flg
+   End Function
+
+#End Region
+
 End Class
