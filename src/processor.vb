@@ -160,7 +160,7 @@ Public Class processor
 
 
 #Region "Add card"
-   Public Shared Function add_card(ByVal add_qry As String) As Integer
+   Public Shared Function add_card(ByVal add_qry As String, ByVal ParamArray values() As Object) As Integer
 
       Dim dbcon As New OleDbConnection
       Dim dbcommand As New OleDbCommand
@@ -173,7 +173,9 @@ Public Class processor
          dbcon.Open()
       End If
       dbcommand.CommandText = add_qry
-
+      For Each value As Object In values
+         dbcommand.Parameters.AddWithValue("?", value)
+      Next
 
       Try
          flg = dbcommand.ExecuteNonQuery()
@@ -507,30 +509,7 @@ Public Class processor
 #Region "sets the status of a card"
 
    Public Shared Function set_card_status(ByVal c As String, ByVal st As String) As Integer
-      Dim dbcon As New OleDbConnection
-      Dim dbcommand As New OleDbCommand
-      Dim flg As Integer
-
-      dbcon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=cards.mdb;Persist Security Info=True"
-      dbcommand.Connection = dbcon
-
-      dbcommand.CommandText = "update card set card_status=?, card_upadte=? where card_no=?"
-      dbcommand.Parameters.AddWithValue("?", If(st, ""))
-      dbcommand.Parameters.AddWithValue("?", DateTime.Now.ToString)
-      dbcommand.Parameters.AddWithValue("?", If(c, ""))
-
-      If dbcon.State = ConnectionState.Closed Then
-         dbcon.Open()
-      End If
-      Try
-         flg = dbcommand.ExecuteNonQuery()
-      Catch dba_ex As Exception
-         flg = 0
-      End Try
-      If dbcon.State = ConnectionState.Open Then
-         dbcon.Close()
-      End If
-      Return flg
+      Return add_card("update card set card_status=?, card_upadte=? where card_no=?", If(st, ""), DateTime.Now.ToString, If(c, ""))
    End Function
 
 #End Region
@@ -538,28 +517,7 @@ Public Class processor
 #Region "deletes a user"
 
    Public Shared Function delete_user(ByVal u As String) As Integer
-      Dim dbcon As New OleDbConnection
-      Dim dbcommand As New OleDbCommand
-      Dim flg As Integer
-
-      dbcon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=cards.mdb;Persist Security Info=True"
-      dbcommand.Connection = dbcon
-
-      dbcommand.CommandText = "delete from client where userid=?"
-      dbcommand.Parameters.AddWithValue("?", If(u, ""))
-
-      If dbcon.State = ConnectionState.Closed Then
-         dbcon.Open()
-      End If
-      Try
-         flg = dbcommand.ExecuteNonQuery()
-      Catch dba_ex As Exception
-         flg = 0
-      End Try
-      If dbcon.State = ConnectionState.Open Then
-         dbcon.Close()
-      End If
-      Return flg
+      Return add_card("delete from client where userid=?", If(u, ""))
    End Function
 
 #End Region
