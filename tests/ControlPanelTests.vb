@@ -54,7 +54,7 @@ Public Class ControlPanelTests
 
     <Fact>
     Public Sub DeleteUser()
-        processor.add_card("insert into client (userid,user_password,user_level) values('ann','pw','Cashier')")
+        StoreCashier()
         Login("admin", "admin")
         OpenTab(3)
         Dim users As ListBox = Find(Of ListBox)("ListBox6")

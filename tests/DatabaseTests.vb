@@ -6,10 +6,6 @@ Public Class DatabaseTests
         processor.add_card("insert into card(card_no,card_status,card_activated,card_upadte,card_initial,card_point,card_notes) VALUES('" & card & "','Active','" & DateTime.Now & "','" & DateTime.Now & "',0,0,'')")
     End Sub
 
-    Private Shared Sub StoreTransaction(ByVal id As Integer, ByVal card As String, ByVal day As DateTime, ByVal balance As Double, ByVal points As Long)
-        processor.add_card("insert into gifttrxn([trns_id],[trns_card],[trns_amount],[trns_type],[trns_user],[trns_date],[trns_balance],[trns_point]) VALUES(" & id & ",'" & card & "',0,'Credit','Admin','" & day & "'," & balance & "," & points & ")")
-    End Sub
-
     <Fact>
     Public Sub BalanceIsTheNewestTransactionsAcrossDaysMonthsAndYears()
         StoreCard("1001")

@@ -74,6 +74,14 @@ Public MustInherit Class FormTest
         Return Find(Of Label)("Label6").Text & " / " & Find(Of Label)("Label7").Text
     End Function
 
+    Protected Shared Sub StoreCashier()
+        processor.add_card("insert into client (userid,user_password,user_level) values('ann','pw','Cashier')")
+    End Sub
+
+    Protected Shared Sub StoreTransaction(ByVal id As Integer, ByVal card As String, ByVal day As DateTime, ByVal balance As Double, ByVal points As Long)
+        processor.add_card("insert into gifttrxn([trns_id],[trns_card],[trns_amount],[trns_type],[trns_user],[trns_date],[trns_balance],[trns_point]) VALUES(" & id & ",'" & card & "',0,'Credit','Admin','" & day & "'," & balance & "," & points & ")")
+    End Sub
+
     Protected Sub OpenTab(ByVal index As Integer)
         Find(Of TabControl)("TabControl1").SelectedIndex = index
     End Sub

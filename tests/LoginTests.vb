@@ -12,7 +12,7 @@ Public Class LoginTests
 
     <Fact>
     Public Sub CashierLogsInToTheFirstTabsOnly()
-        processor.add_card("insert into client (userid,user_password,user_level) values('ann','pw','Cashier')")
+        StoreCashier()
         Assert.Empty(Login("ann", "pw"))
         Assert.Equal("Status: Logged in as Cashier", Status("login_status").Text)
         Assert.True(Tab(1).Enabled)

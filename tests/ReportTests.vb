@@ -36,7 +36,7 @@ Public Class ReportTests
         Login("admin", "admin")
         Activate("1001", "50")
         Logout()
-        processor.add_card("insert into client (userid,user_password,user_level) values('ann','pw','Cashier')")
+        StoreCashier()
         Login("ann", "pw")
         OpenTab(2)
         Assert.Empty(Items("ListBox1"))
@@ -46,7 +46,7 @@ Public Class ReportTests
     <Fact>
     Public Sub DeleteCardOnlyWithZeroBalance()
         ActivateTwo()
-        processor.add_card("insert into gifttrxn([trns_id],[trns_card],[trns_amount],[trns_type],[trns_user],[trns_date],[trns_balance],[trns_point]) VALUES(9,'1002',30,'Debit','Admin','" & DateTime.Now.AddDays(1) & "',0,0)")
+        StoreTransaction(9, "1002", DateTime.Now.AddDays(1), 0, 0)
         OpenTab(2)
         Find(Of ListBox)("ListBox5").SelectedItem = "1001"
         Assert.Equal({"Gift Card has a positive balance. You cannot delete this card. Instead you can inactivate the card."}, Menu("ListBox5", "DeleteCardToolStripMenuItem"))
