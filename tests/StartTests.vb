@@ -1,3 +1,6 @@
+Imports System.IO
+Imports System.Reflection
+
 Public Class StartTests
     Inherits FormTest
 
@@ -10,6 +13,12 @@ Public Class StartTests
         Assert.Equal("Status: Not Logged in", Status("login_status").Text)
         Assert.True(Status("ActivateNow").Visible)
         Assert.Equal("Click here to activate", Status("ActivateNow").Text)
+    End Sub
+
+    <Fact>
+    Public Sub HelpFileForF1StandsInProgramFolder()
+        Dim help As HelpProvider = form.GetType().GetProperty("HelpProvider1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+        Assert.True(File.Exists(help.HelpNamespace))
     End Sub
 
 End Class
