@@ -88,7 +88,6 @@ Partial Public Class Form1
             result = MessageBox.Show("Reward deduction is greater than availabe reward points. Do you want to apply reward points balance to this charge?", "Insufficient Points", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             If result = Windows.Forms.DialogResult.Yes Then
                 charge_points.Text = CStr(reward_points)
-                good = True
             Else
                 charge_points.Focus()
                 charge_points.SelectAll()
