@@ -9,12 +9,12 @@ Public Class setconfig
       Dim ConfigFile As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile()
 
       XmlDoc.Load(ConfigFile)
-      For Each xElement As XmlElement In XmlDoc.DocumentElement
+      For Each xElement As XmlNode In XmlDoc.DocumentElement
          If xElement.Name = "appSettings" Then
             Dim xNode As XmlNode
 
             For Each xNode In xElement.ChildNodes
-               If xNode.Attributes(0).Value = KeyName Then
+               If xNode.NodeType = XmlNodeType.Element AndAlso xNode.Attributes(0).Value = KeyName Then
                   xNode.Attributes(1).Value = KeyValue
                End If
 

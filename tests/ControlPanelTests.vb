@@ -74,6 +74,8 @@ Public Class ControlPanelTests
         Login("admin", "admin")
         OpenTab(3)
         Assert.Equal("10", Find(Of TextBox)("minimum").Text)
+        Dim config As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+        File.WriteAllText(config, File.ReadAllText(config).Replace("<appSettings>", "<!-- shop --><appSettings><!-- limits -->"))
         Try
             Type("minimum", "20")
             Type("maximum", "300")
@@ -81,7 +83,7 @@ Public Class ControlPanelTests
             Assert.Equal({"All values are required. Please try again by filling out all fields."}, Press("Button6"))
             Type("rewardex", "2")
             Assert.Equal({"Gift and reward parameters were saved successfully."}, Press("Button6"))
-            Dim saved As String = File.ReadAllText(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
+            Dim saved As String = File.ReadAllText(config)
             Assert.Contains("<add key=""MIN"" value=""20"" />", saved)
             Assert.Contains("<add key=""MAX"" value=""300"" />", saved)
             Assert.Contains("<add key=""EXCHANGE"" value=""2"" />", saved)
