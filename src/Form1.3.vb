@@ -220,7 +220,7 @@ Partial Public Class Form1
         If check_new_user() Then
             Dim added As Int64
             new_sql = "insert into client (userid,user_password,user_level)" & _
-                                                 "values('" & Replace(Me.uname.Text, "'", "''") & "','" & Replace(Me.upassword.Text, "'", "''") & "','Cashier')"
+                                                 "values('" & Replace(Me.uname.Text, "'", "''") & "','" & processor.hash_password(Me.upassword.Text) & "','Cashier')"
 
 
             added = processor.add_card(new_sql)
@@ -357,9 +357,11 @@ Partial Public Class Form1
 
         If check_update_user() Then
             Dim added As Int64
-            new_sql = "update client set user_password='" & Replace(TextBox3.Text, "'", "''") & "' where userid='" & Replace(TextBox1.Text, "'", "''") & "' and user_password='" & Replace(TextBox2.Text, "'", "''") & "'"
+            new_sql = "update client set user_password='" & processor.hash_password(TextBox3.Text) & "' where userid='" & Replace(TextBox1.Text, "'", "''") & "'"
 
-            added = processor.add_card(new_sql)
+            If processor.get_user(TextBox1.Text, TextBox2.Text) <> "" Then
+                added = processor.add_card(new_sql)
+            End If
             If added > 0 Then
                 MessageBox.Show("User account was updated as: " & Me.TextBox1.Text & " , successfully.", "Success", MessageBoxButtons.OK, _
                                     MessageBoxIcon.Information)

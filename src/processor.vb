@@ -76,9 +76,8 @@ Public Class processor
       dbcon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=cards.mdb;Persist Security Info=True"
       dbcommand.Connection = dbcon
 
-      dbcommand.CommandText = "select * from client where  userid=? and user_password=?"
+      dbcommand.CommandText = "select * from client where  userid=?"
       dbcommand.Parameters.AddWithValue("?", If(u, ""))
-      dbcommand.Parameters.AddWithValue("?", If(p, ""))
 
       If dbcon.State = ConnectionState.Closed Then
          dbcon.Open()
@@ -88,7 +87,9 @@ Public Class processor
       cnt = dbadt.Fill(ds)
       If (cnt > 0) Then
          dr = ds.Tables(0).Rows(0)
-         access_level = dr.Item(2).ToString
+         If hash_password(p, dr.Item(1).ToString) = dr.Item(1).ToString Then
+            access_level = dr.Item(2).ToString
+         End If
       Else
          dr = Nothing
       End If
@@ -97,6 +98,25 @@ Public Class processor
       End If
       Return access_level
    End Function
+
+#Region "hashes a password"
+
+   ' A password is kept as its salt and its PBKDF2 hash, both in Base64, joined by ":". Given the
+   ' stored text, p is hashed again with that salt, so the right password gives the same text.
+   Public Shared Function hash_password(ByVal p As String, Optional ByVal stored As String = Nothing) As String
+      Dim salt(15) As Byte
+      Dim kdf As Security.Cryptography.Rfc2898DeriveBytes
+
+      If stored Like "*:*" Then
+         salt = Convert.FromBase64String(stored.Split(":"c)(0))
+      Else
+         Security.Cryptography.RandomNumberGenerator.Create().GetBytes(salt)
+      End If
+      kdf = New Security.Cryptography.Rfc2898DeriveBytes(If(p, ""), salt, 100000, Security.Cryptography.HashAlgorithmName.SHA256)
+      Return Convert.ToBase64String(salt) & ":" & Convert.ToBase64String(kdf.GetBytes(32))
+   End Function
+
+#End Region
 
 #Region "compputes db record count"
 

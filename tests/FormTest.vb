@@ -75,7 +75,7 @@ Public MustInherit Class FormTest
     End Function
 
     Protected Shared Sub StoreCashier()
-        processor.add_card("insert into client (userid,user_password,user_level) values('ann','pw','Cashier')")
+        processor.add_card("insert into client (userid,user_password,user_level) values('ann','" & processor.hash_password("pw") & "','Cashier')")
     End Sub
 
     Protected Shared Sub StoreTransaction(ByVal id As Integer, ByVal card As String, ByVal day As DateTime, ByVal balance As Double, ByVal points As Long)
