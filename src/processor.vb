@@ -404,7 +404,7 @@ Public Class processor
       dbcon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=cards.mdb;Persist Security Info=True"
       dbcommand.Connection = dbcon
 
-      dbcommand.CommandText = "select LAST(trns_balance),trns_card from gifttrxn where trns_balance > 0 GROUP BY trns_card"
+      dbcommand.CommandText = "select LAST(trns_balance),trns_card from gifttrxn GROUP BY trns_card HAVING LAST(trns_balance) > 0"
 
       If dbcon.State = ConnectionState.Closed Then
          dbcon.Open()
@@ -437,7 +437,7 @@ Public Class processor
       dbcon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=cards.mdb;Persist Security Info=True"
       dbcommand.Connection = dbcon
 
-      dbcommand.CommandText = "select LAST(trns_point),trns_card from gifttrxn where trns_point > 0 GROUP BY trns_card"
+      dbcommand.CommandText = "select LAST(trns_point),trns_card from gifttrxn GROUP BY trns_card HAVING LAST(trns_point) > 0"
 
       If dbcon.State = ConnectionState.Closed Then
          dbcon.Open()
