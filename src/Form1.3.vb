@@ -446,7 +446,7 @@ Partial Public Class Form1
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Try
             File.Copy("cards.mdb", Environment.GetFolderPath( _
-           Environment.SpecialFolder.Personal) & Trim("\cards_backup" & Today.Second) & ".mdb", True)
+           Environment.SpecialFolder.Personal) & Trim("\cards_backup" & Now.ToString("yyyyMMddHHmmss")) & ".mdb", True)
         Catch ex As Exception
             MessageBox.Show("An error occured while a bck file was being saved. Please try again later.", "Backup Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -477,7 +477,7 @@ Partial Public Class Form1
 
     Private Sub DeleteCardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteCardToolStripMenuItem.Click
 
-        If ListBox5.SelectedIndex >= 0 And check_balance_zero(ListBox5.SelectedItem) = 0 Then
+        If ListBox5.SelectedIndex >= 0 AndAlso check_balance_zero(ListBox5.SelectedItem) = 0 Then
 
             If MessageBox.Show("Are you sure you want to delete this card?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                 Dim delete_card As Integer

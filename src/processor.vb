@@ -201,7 +201,7 @@ Public Class processor
          flg = dbcommand.ExecuteNonQuery()
 
       Catch dba_ex As Exception
-
+         Console.WriteLine(dba_ex.Message)
          If dbcon.State = ConnectionState.Open Then
             dbcon.Close()
          End If

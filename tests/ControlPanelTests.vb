@@ -109,9 +109,10 @@ Public Class ControlPanelTests
     Public Sub BackupCopiesTheDatabase()
         Login("admin", "admin")
         OpenTab(3)
-        Dim backup As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "cards_backup0.mdb")
-        File.Delete(backup)
+        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+        Dim before As String() = Directory.GetFiles(folder, "cards_backup*.mdb")
         Assert.Equal({"Backup file created successfully."}, Press("Button5"))
+        Dim backup As String = Directory.GetFiles(folder, "cards_backup*.mdb").Except(before).Single()
         Assert.Equal(File.ReadAllBytes("cards.mdb"), File.ReadAllBytes(backup))
         File.Delete(backup)
     End Sub
