@@ -357,9 +357,8 @@ Partial Public Class Form1
 
         If check_update_user() Then
             Dim added As Int64
-            new_sql = "update client set user_password='" & processor.hash_password(TextBox3.Text) & "' where userid='" & Replace(TextBox1.Text, "'", "''") & "'"
-
             If processor.get_user(TextBox1.Text, TextBox2.Text) <> "" Then
+                new_sql = "update client set user_password='" & processor.hash_password(TextBox3.Text) & "' where userid='" & Replace(TextBox1.Text, "'", "''") & "'"
                 added = processor.add_card(new_sql)
             End If
             If added > 0 Then
