@@ -16,15 +16,15 @@ Partial Public Class Form1
         If do_process() Then
 
             If (charge_type.SelectedIndex = 0) And (Val(charge_amount.Text) > 0) Then
-                amount_change = CDbl(-1 * CDec(Me.charge_amount.Text))
+                amount_change = -CDec(Me.charge_amount.Text)
             End If
 
             If (charge_type.SelectedIndex = 1) And (Val(charge_amount.Text) > 0) Then
-                amount_change = CDbl(CDec(Me.charge_amount.Text))
+                amount_change = CDec(Me.charge_amount.Text)
             End If
 
             If (points_type.SelectedIndex = 1) And (Val(charge_points.Text) > 0) Then
-                points_change = -1 * Val(charge_points.Text)
+                points_change = -Val(charge_points.Text)
             End If
 
             If (points_type.SelectedIndex = 0) And (Val(charge_points.Text) > 0) Then
@@ -37,7 +37,7 @@ Partial Public Class Form1
 
             trx_sql = "insert into gifttrxn" & _
             "([trns_id],[trns_card],[trns_amount],[trns_type],[trns_user],[trns_date],[trns_balance],[trns_point])" & _
-            "VALUES(" & trx_no & ",'" & Replace(Me.giftcard_no.Text, "'", "''") & "'," & CDec(Me.charge_amount.Text) & ",'" & charge_type.SelectedItem & "','" & Replace(user_id, "'", "''") & "','" & Date.Now & "'," & amount & "," & points & ")"
+            "VALUES(" & trx_no & ",'" & Replace(Me.giftcard_no.Text, "'", "''") & "'," & CDec(Me.charge_amount.Text) & ",'" & charge_type.SelectedItem & "','" & Replace(user_level, "'", "''") & "','" & Date.Now & "'," & amount & "," & points & ")"
 
             added = processor.add_card(trx_sql)
             If added > 0 Then
@@ -134,8 +134,8 @@ Partial Public Class Form1
 
         If points_type.SelectedIndex = 0 Then
             If Val(charge_points.Text) * EXCHANGE + reward_points * EXCHANGE > MAX Then
-                Dim options As Long = MAX / EXCHANGE - reward_points
-                MessageBox.Show("Invalid value for reward points. Maximum reward points is: " & options, "Invalid Reward Points", _
+                Dim possible_points As Long = MAX / EXCHANGE - reward_points
+                MessageBox.Show("Invalid value for reward points. Maximum reward points is: " & possible_points, "Invalid Reward Points", _
                                            MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 charge_points.Focus()
                 charge_points.SelectAll()
@@ -406,7 +406,7 @@ Partial Public Class Form1
 
         login_status.Text = "Status: Not Logged in"
 
-        user_id = ""
+        user_level = ""
         user_name.Focus()
         user_name.SelectAll()
     End Sub
@@ -424,16 +424,11 @@ Partial Public Class Form1
                     If ac_trx(1).ToString = "Active" Then
                         MessageBox.Show("This is an active card. If you need to add credit to the card go to Charge a Card tab, and process the card.", "Active Card Already Exist", _
                                                       MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                        If active_inactive Then
-                            active_inactive = False
-
-                        End If
+                        active_inactive = False
                     Else
                         MessageBox.Show("This is an inactive card. If you wish to Re-Activate the card go to control panel and process the card.", "Inactive Card Already Exist", _
                                                                               MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                        If active_inactive Then
-                            active_inactive = False
-                        End If
+                        active_inactive = False
                     End If
 
                 Next
@@ -456,7 +451,7 @@ Partial Public Class Form1
 
     Public Function check_balance_zero(ByVal id As String) As Decimal
         Dim trans_sql As String
-        Dim trans_det As New DataTable
+        Dim trans_det As DataTable
         check_balance_zero = 0
         trans_sql = "select * from gifttrxn where trns_card='" & Replace(id, "'", "''") & "' ORDER BY trns_date DESC"
         trans_det = processor.get_balance(trans_sql)
@@ -479,10 +474,10 @@ Partial Public Class Form1
         If ListBox5.SelectedIndex >= 0 AndAlso check_balance_zero(ListBox5.SelectedItem) = 0 Then
 
             If MessageBox.Show("Are you sure you want to delete this card?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-                Dim delete_card As Integer
+                Dim deleted As Integer
                 Dim del_trx As String = "DELETE from card where card_no='" & Replace(CStr(ListBox5.SelectedItem), "'", "''") & "'"
-                delete_card = processor.add_card(del_trx)
-                If delete_card > 0 Then
+                deleted = processor.add_card(del_trx)
+                If deleted > 0 Then
                     MessageBox.Show("Gift Card Number " & ListBox5.SelectedItem & " was deleted from Database.", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ListBox5.Items.RemoveAt(ListBox5.SelectedIndex)
                 Else

@@ -93,7 +93,7 @@ Partial Public Class Form1
         Dim result As String = get_user(user_name.Text, passcode.Text)
         ' An empty result from get_user means the login failed.
         If result <> "" Then
-            user_id = result
+            user_level = result
             login_status.Text = "Status: Logged in as " & result
             user_name.ResetText()
             passcode.ResetText()
@@ -134,21 +134,18 @@ Partial Public Class Form1
         ' "^" separates stripe fields. Until one arrives, the swipe text counts as incomplete and
         ' card_no is left untouched.
         If swipe.Text.LastIndexOf("^") >= 0 Then
-            Dim result As String
-            result = parse_card(swipe.Text)
-            card_no.Text = result
+            card_no.Text = parse_card(swipe.Text)
             swipe.Focus()
         End If
     End Sub
     Private Sub set_transaction()
         Dim trx_id As Double
         trx_id = make_trx_no()
-        Dim tmp As Long
         ' The activation amount is written as both the transaction amount and the opening balance.
         ' Later balance lookups read the newest row's balance.
-        Dim sqlCount As String = "insert into gifttrxn([trns_id],[trns_card],[trns_amount],[trns_type],[trns_user],[trns_date],[trns_balance],[trns_point])" & _
-        "VALUES(" & trx_id & ",'" & Replace(card_no.Text, "'", "''") & "'," & Val(card_amount.Text) & ",'Credit','" & Replace(user_id, "'", "''") & "','" & DateTime.Now & "'," & Val(card_amount.Text) & "," & Val(card_points.Text) & ")"
-        tmp = add_card(sqlCount)
+        Dim trx_sql As String = "insert into gifttrxn([trns_id],[trns_card],[trns_amount],[trns_type],[trns_user],[trns_date],[trns_balance],[trns_point])" & _
+        "VALUES(" & trx_id & ",'" & Replace(card_no.Text, "'", "''") & "'," & Val(card_amount.Text) & ",'Credit','" & Replace(user_level, "'", "''") & "','" & DateTime.Now & "'," & Val(card_amount.Text) & "," & Val(card_points.Text) & ")"
+        add_card(trx_sql)
     End Sub
 
 
@@ -181,23 +178,23 @@ Partial Public Class Form1
 
         End If
 
-        Dim sqlCount As String = "insert into card(card_no,card_status,card_activated,card_upadte,card_initial,card_point,card_notes)" & _
+        Dim card_sql As String = "insert into card(card_no,card_status,card_activated,card_upadte,card_initial,card_point,card_notes)" & _
         "VALUES('" & Replace(card_no.Text, "'", "''") & "','Active','" & DateTime.Now & "','" & DateTime.Now & "'," & Val(card_amount.Text) & "," & Val(card_points.Text) & _
         ",'" & Replace(card_notes.Text, "'", "''") & "')"
 
-        Dim objID As Long
+        Dim added As Long
 
-        objID = add_card(sqlCount)
-        ' The transaction row is written only after the card row insert returns a positive id. A
+        added = add_card(card_sql)
+        ' The transaction row is written only after the card row insert reports a row added. A
         ' result of 0 or less is treated as a failed activation.
-        If objID > 0 Then
+        If added > 0 Then
             set_transaction()
             MessageBox.Show("Gift card was activated successfully. Available amount:$" & card_amount.Text & ".", "Activation Successful", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Button2.PerformClick()
 
         End If
 
-        If objID <= 0 Then
+        If added <= 0 Then
             MessageBox.Show("An error occured while activation was in progress. Please check the account number and also make sure that card has not been already activated.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End If
@@ -236,7 +233,7 @@ Partial Public Class Form1
 
         ' The admin test is repeated here, so card totals load only for the admin user even if tab
         ' 2 is reached otherwise.
-        If TabControl1.SelectedIndex = 2 AndAlso user_id = "Admin" Then
+        If TabControl1.SelectedIndex = 2 AndAlso user_level = "Admin" Then
             Dim cards As DataTable
             ' The filter is appended to the query as a where clause, leading space included.
             ' Passing an empty string lists every card.
@@ -285,7 +282,7 @@ Partial Public Class Form1
 
 
         End If
-        If TabControl1.SelectedIndex = 3 AndAlso user_id = "Admin" Then
+        If TabControl1.SelectedIndex = 3 AndAlso user_level = "Admin" Then
             list_users(ListBox6)
             ' The settings tab shows the values from the application config each time it is
             ' opened.
@@ -300,9 +297,7 @@ Partial Public Class Form1
         ' InStr is 1-based, so any "^" gives a value above 0. This matches the LastIndexOf test on
         ' the activation tab.
         If InStr(swipe2.Text, "^") > 0 Then
-            Dim result As String
-            result = parse_card(swipe2.Text)
-            giftcard_no.Text = result
+            giftcard_no.Text = parse_card(swipe2.Text)
             swipe2.Focus()
         End If
 
@@ -321,9 +316,9 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub check_balance(ByVal id As String, ByVal l1 As Label, ByVal l2 As Label, ByVal showit As Boolean)
+    Private Sub check_balance(ByVal id As String, ByVal balance_label As Label, ByVal points_label As Label, ByVal showit As Boolean)
         Dim sql As String
-        Dim dt As New DataTable()
+        Dim dt As DataTable
         ' Newest transaction comes first, so row 0 holds the current balance and points.
         sql = "select * from gifttrxn where trns_card='" & Replace(id, "'", "''") & "' ORDER BY trns_date DESC"
 
@@ -344,8 +339,8 @@ Partial Public Class Form1
         ' In the insert list, those positions are trns_balance and trns_point.
         gc_balance = dt.Rows(0).Item(6).ToString
         reward_points = dt.Rows(0).Item(7).ToString
-        l1.Text = "Gift Card Balance: $" & gc_balance
-        l2.Text = "Reward Points: " & reward_points & " (Cash Value: $" & reward_points * EXCHANGE & ")"
+        balance_label.Text = "Gift Card Balance: $" & gc_balance
+        points_label.Text = "Reward Points: " & reward_points & " (Cash Value: $" & reward_points * EXCHANGE & ")"
         ' Focus moves to the charge amount only when the caller asks for it.
         If showit = True Then
             charge_amount.Focus()

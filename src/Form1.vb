@@ -46,7 +46,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Starts as Nothing for every new form instance.
     ''' </summary>
-    Dim user_id As String = Nothing
+    Dim user_level As String = Nothing
     ''' <summary>
     ''' Starts at zero for every new form instance, as does reward_points below.
     ''' </summary>
