@@ -32,7 +32,7 @@ Public Class processor
       Return flg
    End Function
 
-   Public Shared Function get_notes(ByVal u As String) As String
+   Public Shared Function get_notes(ByVal c As String) As String
       Dim notes As String = Nothing
       Dim dbcon As New OleDbConnection
       Dim dbcommand As New OleDbCommand
@@ -45,7 +45,7 @@ Public Class processor
       dbcommand.Connection = dbcon
 
       dbcommand.CommandText = "select * from card where card_no=?"
-      dbcommand.Parameters.AddWithValue("?", If(u, ""))
+      dbcommand.Parameters.AddWithValue("?", If(c, ""))
       If dbcon.State = ConnectionState.Closed Then
          dbcon.Open()
       End If
@@ -55,8 +55,6 @@ Public Class processor
       If (cnt > 0) Then
          dr = ds.Tables(0).Rows(0)
          notes = dr.Item(6).ToString
-      Else
-         dr = Nothing
       End If
       If dbcon.State = ConnectionState.Open Then
          dbcon.Close()
@@ -90,8 +88,6 @@ Public Class processor
          If hash_password(p, dr.Item(1).ToString) = dr.Item(1).ToString Then
             access_level = dr.Item(2).ToString
          End If
-      Else
-         dr = Nothing
       End If
       If dbcon.State = ConnectionState.Open Then
          dbcon.Close()
@@ -227,7 +223,6 @@ Public Class processor
       dbcommand.Connection = dbcon
 
       dbcommand.CommandText = q
-      tb = New DataTable
 
       If dbcon.State = ConnectionState.Closed Then
          dbcon.Open()
@@ -237,10 +232,8 @@ Public Class processor
       cnt = dbadt.Fill(ds)
 
       If (cnt > 0) Then
-         tb.Clear()
          tb = ds.Tables(0)
       Else
-
          tb = Nothing
       End If
       If dbcon.State = ConnectionState.Open Then
@@ -324,7 +317,6 @@ Public Class processor
       Dim dbcommand As New OleDbCommand
       Dim dbadt As New OleDbDataAdapter
       Dim ds As New DataSet
-      Dim tb As DataTable
       Dim cnt As Long
       Dim flg As Boolean
 
@@ -340,16 +332,8 @@ Public Class processor
       End If
       dbadt.SelectCommand = dbcommand
       cnt = dbadt.Fill(ds)
-      If (cnt > 0) Then
-         tb = ds.Tables(0)
-         If Not flg Then
-            flg = True
-         End If
-      Else
-         tb = Nothing
-         If flg Then
-            flg = False
-         End If
+      If cnt = 0 Then
+         flg = False
       End If
       If dbcon.State = ConnectionState.Open Then
          dbcon.Close()
