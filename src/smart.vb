@@ -1,8 +1,5 @@
 Public NotInheritable Class smart
 
     Private Sub smart_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If My.Application.Info.Title <> "" Then
-        End If
-
     End Sub
 End Class
